@@ -7,6 +7,8 @@ Public Class frmMain
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
+        Dim sw As StreamWriter = Nothing
+
         Try
 
             Dim Ausgabe_File As String
@@ -28,12 +30,12 @@ Public Class frmMain
 
             ' File.Move fails if the destination exists, so the old backup is removed before
             ' DATA.html is kept as DATA_SAV.html.
-            If File.Exists("DATA_SAV.html") Then
-                File.Delete("DATA_SAV.html")
+            If File.Exists(Ausgabe_File + "DATA_SAV.html") Then
+                File.Delete(Ausgabe_File + "DATA_SAV.html")
             End If
 
-            If File.Exists("DATA.html") Then
-                File.Move("DATA.html", "DATA_SAV.html")
+            If File.Exists(Ausgabe_File + Output_File) Then
+                File.Move(Ausgabe_File + Output_File, Ausgabe_File + "DATA_SAV.html")
             End If
 
 
@@ -45,9 +47,8 @@ Public Class frmMain
 
             Lang2()
 
-            Dim sw As StreamWriter
-            ' The file is opened in append mode, so any DATA.html still present at this path is
-            ' extended rather than replaced.
+            ' The file is opened in append mode; the DATA.html at this path was kept as
+            ' DATA_SAV.html above, so a new page is begun.
             sw = New StreamWriter(Ausgabe_File + Output_File, True)
 
             sw.WriteLine("<!DOCTYPE html PUBLIC ""-//W3C//DTD XHTML 1.1//EN"" ""http://www.w3.org/TR/xhtml11/DTD/xhtml11.dtd"">")
@@ -113,23 +114,24 @@ Public Class frmMain
 
                 Loop
 
-                sw.WriteLine("<input type=""hidden"" name=""campaign"" value=""escan"" />")
-                sw.WriteLine("</fieldset>")
-
-                sw.WriteLine("<fieldset>")
-                sw.WriteLine("<input type=""submit"" value=""Login"" />")
-                sw.WriteLine("</fieldset>")
-                sw.WriteLine("</form>")
-
-                sw.WriteLine("</body>")
-                sw.WriteLine("</html>")
-
                 ' The scan file must be closed here, because it is moved to SCANNED.SAV further
                 ' down.
                 FileClose(1)
-                sw.Close()
 
             End If
+
+            sw.WriteLine("<input type=""hidden"" name=""campaign"" value=""escan"" />")
+            sw.WriteLine("</fieldset>")
+
+            sw.WriteLine("<fieldset>")
+            sw.WriteLine("<input type=""submit"" value=""Login"" />")
+            sw.WriteLine("</fieldset>")
+            sw.WriteLine("</form>")
+
+            sw.WriteLine("</body>")
+            sw.WriteLine("</html>")
+
+            sw.Close()
 
             ' These are cleared so that the move to SCANNED.SAV finds no existing file.
             If File.Exists("SCANNED.TMP") Then
@@ -152,7 +154,7 @@ Public Class frmMain
                 ' Opening a document starts the program associated with .html. Any failure here,
                 ' such as Process.Start returning Nothing, is only written to Error.txt, and the
                 ' success status below is still shown.
-                Dim myProcess As System.Diagnostics.Process = Process.Start("Data.html")
+                Dim myProcess As System.Diagnostics.Process = Process.Start(Ausgabe_File + Output_File)
                 Label1.Text = myProcess.ProcessName.ToString
 
             Catch ex As Exception
@@ -177,15 +179,20 @@ Public Class frmMain
 
         Catch ex As Exception
             lblStatus.Text = "Fehler: " + ex.Message.ToString()
+            FileClose(1)
+            If sw IsNot Nothing Then sw.Close()
 
         End Try
 
     End Sub
 
     Private Sub btnConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConfig.Click
+        Dim sStatus As String = lblStatus.Text
         frmSetup.ShowDialog()
-        ' The labels are set again so that a changed iSprache takes effect at once.
+        ' The labels are set again so that a changed iSprache takes effect at once; an error
+        ' from the start stays shown.
         Lang2()
+        If sStatus.StartsWith("Fehler: ") Then lblStatus.Text = sStatus
 
     End Sub
 

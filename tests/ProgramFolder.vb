@@ -20,19 +20,10 @@ Module ProgramFolder
         End If
     End Sub
 
-    ''' <summary>
-    ''' Starts frmMain as the program does and returns it, loaded. Each start has a thread of its
-    ''' own: a failed transfer leaves the scan file open under file number 1, and the VB run-time
-    ''' library keeps file numbers per thread.
-    ''' </summary>
+    ''' <summary>Starts frmMain as the program does and returns it, loaded.</summary>
     Public Function StartMain() As Lormenia.frmMain
-        Dim f As Lormenia.frmMain = Nothing
-        Dim t As New Threading.Thread(Sub()
-                                          f = New Lormenia.frmMain()
-                                          f.Show()
-                                      End Sub)
-        t.Start()
-        t.Join()
+        Dim f As New Lormenia.frmMain()
+        f.Show()
         Return f
     End Function
 

@@ -26,6 +26,15 @@ Public Class ScanTransferTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Transfer_WithoutScanFile_WritesWholeLoginPage()
+        Prepare("[PARAMETER]" + vbCrLf + "User=jo" + vbCrLf + "iSprache=0" + vbCrLf, Nothing)
+
+        Using f As frmMain = StartMain()
+            Assert.EndsWith("</html>" + Environment.NewLine, File.ReadAllText("DATA.html"))
+        End Using
+    End Sub
+
     <Theory>
     <InlineData("iSprache=1", "4001234, 5" + vbCrLf)>
     <InlineData("", "4001234, 5 ,x" + vbCrLf)>
