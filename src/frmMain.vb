@@ -11,11 +11,11 @@ Public Class frmMain
 
         Try
 
-            Dim Ausgabe_File As String
+            Dim Ausgabe_Pfad As String
             Dim Input_File As String
             Dim Output_File As String
-            Dim sChk1 As String
-            Dim sChk2 As String
+            Dim sZeile As String
+            Dim sRest As String
             Dim sArt As String = "Barcode"
             Dim sAnz As String
             Dim n As Long
@@ -24,18 +24,18 @@ Public Class frmMain
 
             Input_File = "SCANNED.TXT"
             Output_File = "DATA.html"
-            Ausgabe_File = clsIni.AppPath
+            Ausgabe_Pfad = clsIni.AppPath
 
             Dim wb As WebBrowser = New WebBrowser()
 
             ' File.Move fails if the destination exists, so the old backup is removed before
             ' DATA.html is kept as DATA_SAV.html.
-            If File.Exists(Ausgabe_File + "DATA_SAV.html") Then
-                File.Delete(Ausgabe_File + "DATA_SAV.html")
+            If File.Exists(Ausgabe_Pfad + "DATA_SAV.html") Then
+                File.Delete(Ausgabe_Pfad + "DATA_SAV.html")
             End If
 
-            If File.Exists(Ausgabe_File + Output_File) Then
-                File.Move(Ausgabe_File + Output_File, Ausgabe_File + "DATA_SAV.html")
+            If File.Exists(Ausgabe_Pfad + Output_File) Then
+                File.Move(Ausgabe_Pfad + Output_File, Ausgabe_Pfad + "DATA_SAV.html")
             End If
 
 
@@ -49,7 +49,7 @@ Public Class frmMain
 
             ' The file is opened in append mode; the DATA.html at this path was kept as
             ' DATA_SAV.html above, so a new page is begun.
-            sw = New StreamWriter(Ausgabe_File + Output_File, True)
+            sw = New StreamWriter(Ausgabe_Pfad + Output_File, True)
 
             sw.WriteLine("<!DOCTYPE html PUBLIC ""-//W3C//DTD XHTML 1.1//EN"" ""http://www.w3.org/TR/xhtml11/DTD/xhtml11.dtd"">")
             sw.WriteLine("<html xmlns=""http://www.w3.org/1999/xhtml"" xml:lang=""de"">")
@@ -89,18 +89,18 @@ Public Class frmMain
                     ' comma. For example, "4001234, 5 ,x" gives code "4001234" and amount "5".
                     ' With fewer than two commas, Substring throws and the outer handler shows the
                     ' error in lblStatus.
-                    sChk1 = LineInput(1)
+                    sZeile = LineInput(1)
 
-                    i = sChk1.IndexOf(",")
-                    sChk2 = sChk1.Substring(i + 1)
-                    sChk2 = Trim(sChk2)
+                    i = sZeile.IndexOf(",")
+                    sRest = sZeile.Substring(i + 1)
+                    sRest = Trim(sRest)
 
-                    x = sChk2.IndexOf(",")
+                    x = sRest.IndexOf(",")
 
-                    sArt = sChk1.Substring(0, i)
+                    sArt = sZeile.Substring(0, i)
                     sArt = Trim(sArt)
 
-                    sAnz = sChk2.Substring(0, x)
+                    sAnz = sRest.Substring(0, x)
                     sAnz = Trim(sAnz)
 
                     ' Codes and amounts are written in pairs, so the receiver can match them by
@@ -154,7 +154,7 @@ Public Class frmMain
                 ' Opening a document starts the program associated with .html. Any failure here,
                 ' such as Process.Start returning Nothing, is only written to Error.txt, and the
                 ' success status below is still shown.
-                Dim myProcess As System.Diagnostics.Process = Process.Start(Ausgabe_File + Output_File)
+                Dim myProcess As System.Diagnostics.Process = Process.Start(Ausgabe_Pfad + Output_File)
                 Label1.Text = myProcess.ProcessName.ToString
 
             Catch ex As Exception
