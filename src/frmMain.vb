@@ -144,9 +144,9 @@ Public Class frmMain
                 File.Delete("SCANNED.SAV")
             End If
 
-            If File.Exists("SCANNED.TXT") Then
-                File.Move("SCANNED.TXT", "SCANNED.SAV")
-                File.Delete("SCANNED.TXT")
+            If File.Exists(Input_File) Then
+                File.Move(Input_File, "SCANNED.SAV")
+                File.Delete(Input_File)
             End If
 
             Try
