@@ -26,8 +26,6 @@ Public Class frmMain
             Output_File = "DATA.html"
             Ausgabe_Pfad = clsIni.AppPath
 
-            Dim wb As WebBrowser = New WebBrowser()
-
             ' File.Move fails if the destination exists, so the old backup is removed before
             ' DATA.html is kept as DATA_SAV.html.
             If File.Exists(Ausgabe_Pfad + "DATA_SAV.html") Then
@@ -155,10 +153,10 @@ Public Class frmMain
                 ' such as Process.Start returning Nothing, is only written to Error.txt, and the
                 ' success status below is still shown.
                 Dim myProcess As System.Diagnostics.Process = Process.Start(Ausgabe_Pfad + Output_File)
-                Label1.Text = myProcess.ProcessName.ToString
+                Label1.Text = myProcess.ProcessName
 
             Catch ex As Exception
-                System.IO.File.WriteAllText(Application.StartupPath + "\Error.txt", ex.StackTrace.ToString())
+                System.IO.File.WriteAllText(Application.StartupPath + "\Error.txt", ex.StackTrace)
             End Try
 
             If iSprache = 0 Then
@@ -178,7 +176,7 @@ Public Class frmMain
             End If
 
         Catch ex As Exception
-            lblStatus.Text = "Fehler: " + ex.Message.ToString()
+            lblStatus.Text = "Fehler: " + ex.Message
             FileClose(1)
             If sw IsNot Nothing Then sw.Close()
 
